@@ -352,7 +352,7 @@ Ende:
         Dim files() As String = System.IO.Directory.GetFiles(sSrcPath)
         For Each i In files
 
-            bakfile = i.Substring(i.LastIndexOf("\") + 1)
+            bakfile = IO.Path.GetFileName(i)
 
             ' The copy overwrites a file only when bOverWrite is set. Otherwise existing files are
             ' skipped.
@@ -373,7 +373,7 @@ Ende:
                 ' recurse into itself. The match is an exact string match against the path
                 ' GetDirectories returns.
                 If j <> sDestPath Then
-                    basename = j.Substring(j.LastIndexOf("\") + 1)
+                    basename = IO.Path.GetFileName(j)
 
                     CopyFolder(j, sDestPath & "\" & basename, True, bOverWrite)
 

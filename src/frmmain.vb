@@ -131,7 +131,7 @@ Public Class frmmain
         Try
             For Each Folders In IO.Directory.GetDirectories(ss.Datenpfad)
                 Debug.Print(IO.Directory.GetParent(Folders).ToString)
-                Ordnername = Replace(Replace(Folders, IO.Directory.GetParent(Folders).ToString(), ""), "\", "")
+                Ordnername = Replace(Replace(Folders, IO.Directory.GetParent(Folders).ToString(), ""), DirectorySeparatorChar, "")
                 ' A folder named "88" is left out of this menu, though ReadOrdner still lists it.
                 If Not (Ordnername = "88") Then ToolStripMenuItem2.DropDownItems.Add(Ordnername, Nothing, AddressOf ext2)
             Next
@@ -224,7 +224,7 @@ Public Class frmmain
                         ' panel size back on the next paint of the split containers.
                         GMap1.Width = 400
                         GMap1.Height = 400
-                        GMap1.ToImage.Save(Ordner & "\MAP_" & zaehler & ".jpg", Imaging.ImageFormat.Jpeg)
+                        GMap1.ToImage.Save(Combine(Ordner, "MAP_" & zaehler & ".jpg"), Imaging.ImageFormat.Jpeg)
 
 
                         Print(1, "<a href='" & tx_URL & "' target='new'><img src='MAP_" & zaehler & ".jpg'></a>" & vbNewLine)
@@ -266,9 +266,9 @@ Public Class frmmain
             TSCordner.Items.Clear()
             For Each Folders In IO.Directory.GetDirectories(ss.Datenpfad)
 
-                ' The folder name is the path with the parent path and the backslashes removed.
+                ' The folder name is the path with the parent path and the separators removed.
                 ' For example, "C:\Daten\Urlaub" gives "Urlaub".
-                O = Replace(Replace(Folders, IO.Directory.GetParent(Folders).ToString(), ""), "\", "")
+                O = Replace(Replace(Folders, IO.Directory.GetParent(Folders).ToString(), ""), DirectorySeparatorChar, "")
 
                 TSCordner.Items.Add(O)
             Next
@@ -320,24 +320,24 @@ Public Class frmmain
         Try
             '1. Pfade und Text mit der Gruppe anlegen
 
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath & "\folder.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath & "\bild.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath & "\track.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath & "\select.gif"))
+            myImageList.Images.Add(Image.FromFile(Combine(Application.StartupPath, "folder.gif")))
+            myImageList.Images.Add(Image.FromFile(Combine(Application.StartupPath, "bild.gif")))
+            myImageList.Images.Add(Image.FromFile(Combine(Application.StartupPath, "track.gif")))
+            myImageList.Images.Add(Image.FromFile(Combine(Application.StartupPath, "select.gif")))
             ' Icon indices follow the order of the four Adds: 0 folder, 1 picture, 2 track, 3
             ' selected. Each call appends four more images, so only 0 to 3 are referenced.
             TreeView1.ImageList = myImageList
             GruppeAktuell = " "
 
-            For Each Datei In IO.Directory.GetFiles(ss.Datenpfad & "\" & Ordner)
+            For Each Datei In IO.Directory.GetFiles(ss.Datenpfad & "\" & Ordner).OrderBy(Function(f) f, StringComparer.Ordinal)
                 If LCase(IO.Path.GetExtension(Datei)) = ".jpg" Then
 
                     Gruppe = IO.Path.GetFileName(Datei)
                     GruppeTeil = Teil1(Gruppe, "+")
 
                     ' A group node is added whenever a file's group prefix differs from the
-                    ' previous file's. One node per group therefore relies on the files of a group
-                    ' coming in a row from GetFiles.
+                    ' previous file's. The files are sorted by name, so those of a group come in a
+                    ' row and each group gets one node.
                     If Not (GruppeTeil = GruppeAktuell) Then
                         Debug.Print(LCase(IO.Path.GetExtension(Datei)) & "Gruppe-->" & GruppeTeil)
                         TreeView1.Nodes.Add(GruppeTeil)
@@ -424,10 +424,10 @@ Public Class frmmain
             ' group and shows its track.
             If InStr(e.Node.FullPath, "\") > 0 Then 'Hier sollte ein Bild angezeitg werden
                 PB1.Image = Nothing
-                PB1.ImageLocation = ss.Datenpfad & "\" & TSCordner.Text & "\" & e.Node.ToolTipText
+                PB1.ImageLocation = Combine(ss.Datenpfad, TSCordner.Text, e.Node.ToolTipText)
 
                 If frmview.Visible = True Then
-                    frmview.PB1.ImageLocation = ss.Datenpfad & "\" & TSCordner.Text & "\" & e.Node.ToolTipText
+                    frmview.PB1.ImageLocation = Combine(ss.Datenpfad, TSCordner.Text, e.Node.ToolTipText)
                     frmview.Label1.Text = TSCordner.Text & ":  " & Teil1(e.Node.ToolTipText, "+") & ":       " & Teil2(Teil1(e.Node.ToolTipText, "#"), "+")
                 End If
                 PB1.SizeMode = PictureBoxSizeMode.Zoom
