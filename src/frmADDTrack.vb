@@ -226,9 +226,8 @@ errHandel:
                         ' ends the whole run, including the save.
                         Time1 = DateTime.Parse(dgbilder.Item(2, i).Value)
 
-                        ' This compares against row 1, not row 0. A photo taken before that
-                        ' point's time is skipped.
-                        Time2 = DateTime.Parse(DG.Item(0, 1).Value)
+                        ' A photo taken before the track's first point is skipped.
+                        Time2 = DateTime.Parse(DG.Item(0, 0).Value)
 
                         ' The difference is positive when the track time is later than the photo
                         ' time.

@@ -713,6 +713,7 @@ Public Class frmmain
 
         'Umbenennen in der GPX Datei 
 
+        If Dir(ss.Datenpfad & "\" & TSCordner.Text & "\" & A & ".gpx") <> "" Then
         FileOpen(1, ss.Datenpfad & "\" & TSCordner.Text & "\" & A & ".gpx", OpenMode.Input)
         ' The group's GPX is rewritten line by line into temp.gpx in the start folder, with every
         ' occurrence of the old file name replaced, and is then copied back over the original.
@@ -730,6 +731,7 @@ Public Class frmmain
 
         C = Application.StartupPath & "\temp.gpx"
         FileCopy(C, ss.Datenpfad & "\" & TSCordner.Text & "\" & A & ".gpx")
+        End If
         LoadData(TSCordner.Text)
         TreeView1.Nodes(bufferN).Expand()
 
@@ -879,6 +881,19 @@ Public Class frmmain
         B2 = NeueGruppe & "+" & B
         FileCopy(Lokale_ADR & Buffer, Lokale_ADR & B2)
         Kill(Lokale_ADR & Buffer)
+
+        LoadData(TSCordner.Text)
+        Try
+            TreeView1.Nodes(bufferN).Expand()
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub LöschenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LöschenToolStripMenuItem.Click
+        If MsgBox("Soll das Bild " & Buffer & " gelöscht werden?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        Kill(ss.Datenpfad & "\" & TSCordner.Text & "\" & Buffer)
 
         LoadData(TSCordner.Text)
         Try

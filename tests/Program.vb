@@ -30,11 +30,13 @@ Module Program
         For Each name In {"Privat+Turm#49!5_7!25", "Privat+Burg#49!6_7!3", "Allgemein+Haus#48!1_11!5", "Allgemein+See#48!2_11!6"}
             Jpeg(Path.Combine(folder, name & ".jpg"))
         Next
-        File.WriteAllText(Path.Combine(folder, "Privat.gpx"), "<gpx><trk><trkseg>" &
-            "<trkpt lat='49.5' lon='7.25'><time>2026-06-01T10:00:00Z</time></trkpt>" &
-            "<trkpt lat='49.55' lon='7.3'><time>2026-06-01T10:00:10Z</time></trkpt>" &
-            "<trkpt lat='49.6' lon='7.3'><time>2026-06-01T10:00:20Z</time></trkpt>" &
-            "</trkseg></trk>" & vbLf & "<wpt lat='49.5' lon='7.25'><name>BILD:Privat+Turm#49!5_7!25.jpg</name></wpt>" & vbLf & "</gpx>")
+        File.WriteAllLines(Path.Combine(folder, "Privat.gpx"), {"<gpx><trk><trkseg>",
+            "<trkpt lat='49.5' lon='7.25'><time>2026-06-01T10:00:00Z</time></trkpt>",
+            "<trkpt lat='49.55' lon='7.3'><time>2026-06-01T10:00:10Z</time></trkpt>",
+            "<trkpt lat='49.6' lon='7.3'><time>2026-06-01T10:00:20Z</time></trkpt>",
+            "</trkseg></trk>",
+            "<wpt lat='49.5' lon='7.25'><time>2026-06-01T10:00:30Z</time>", "<name>BILD:Privat+Turm#49!5_7!25.jpg</name></wpt>",
+            "</gpx>"})
         Return data
     End Function
 

@@ -1,0 +1,38 @@
+Public Class TrackTests
+    <Fact>
+    Sub SynchroniseTagsPhotoWithNextTrackPoint()
+        Dim data = Urlaub(), photos = NewData()
+        Dim photo = Path.Combine(photos, "IMG1.jpg"), early = Path.Combine(photos, "IMG0.jpg")
+        Jpeg(photo)
+        Jpeg(early)
+        File.SetLastWriteTime(photo, New DateTime(2026, 6, 1, 12, 0, 5))
+        File.SetLastWriteTime(early, New DateTime(2026, 6, 1, 11, 59, 0))
+        UI.Run(Sub()
+                   Dim main = Open(data)
+                   main.TrackToolStripMenuItem.PerformClick()
+                   Dim track = Phototagger.My.MyProject.Forms.frmADDTrack
+                   main.OFD.FileName = Path.Combine(data, "Urlaub", "Privat.gpx")
+                   UI.Answer(UI.Click("Open"))
+                   track.Button1.PerformClick()
+                   Assert.Equal("2026-06-01 10:00:10", track.DG.Item(0, 1).Value)
+
+                   main.FD.SelectedPath = photos
+                   UI.Answer(UI.Click("OK"))
+                   track.Button2.PerformClick()
+                   Assert.Equal(2, track.dgbilder.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(2).Value = "2026-06-01 12:00:05" OrElse r.Cells(2).Value = "2026-06-01 11:59:00"))
+
+                   track.UD.Value = 2
+                   UI.Answer(UI.Click("OK"))
+                   track.Button3.PerformClick()
+                   Assert.Equal("2026-06-01 12:00:10", track.DG.Item(0, 1).Value)
+
+                   UI.Answer(UI.Type("Tour"), UI.Click("OK"))
+                   track.Button5.PerformClick()
+                   track.Button4.PerformClick()
+               End Sub)
+        Assert.Equal("Es wurden 1 Bilder dem Track zugeordnet" & vbCrLf, UI.Seen.Last())
+        Dim tagged = Path.Combine(data, "Urlaub", "Tour+IMG1#49!55_7!3.jpg")
+        Assert.True(File.Exists(tagged))
+        Assert.Contains("<name>BILD:Tour+IMG1#49!55_7!3.jpg </name>", File.ReadAllText(Path.Combine(data, "Urlaub", "Tour.gpx")))
+    End Sub
+End Class
