@@ -214,7 +214,7 @@ Ende:
         m = m / 60
 
         Dim res As String
-        res = Str(Val(g) + m)
+        res = Str(Val(vz & 1) * (Val(g) + m))
         Return Replace(res, ",", ".")
 
     End Function
@@ -241,7 +241,7 @@ Ende:
         m = m / 60
 
         Dim res As String
-        res = Str(Val(g) + m)
+        res = Str(Val(vz & 1) * (Val(g) + m))
         Return Replace(res, ",", ".")
 
     End Function

@@ -335,7 +335,7 @@ nxt:
 
         Print(1, tmp)
         For d = 0 To DG.Rows.Count - 2
-            If (Len(DG.Item(9, d).Value) > 1) Then
+            If (Len(CStr(DG.Item(9, d).Value)) > 1) Then
 
                 Print(1, "  <wpt lat='" & Replace(DG.Item(1, d).Value, ",", ".") & "' lon='" & Replace(DG.Item(2, d).Value, ",", ".") & "'>" & vbNewLine)
                 Print(1, "<ele>" & DG.Item(3, d).Value & " </ele>" & vbNewLine)

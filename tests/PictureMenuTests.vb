@@ -38,4 +38,43 @@ Public Class PictureMenuTests
         Assert.DoesNotContain("Allgemein+See#48!2_11!6.jpg", Names(data))
         Assert.Equal(4, Names(data).Length)
     End Sub
+
+    <Fact>
+    Sub CommentIsWrittenShownAndKeptOnEmptyAnswer()
+        Dim data = Urlaub(), given As New List(Of String)
+        UI.Run(Sub()
+                   Dim main = Open(data)
+                   Pick(main, "Turm")
+                   UI.Answer(UI.Type("Schöne Aussicht", given))
+                   main.BemerkungVergebenToolStripMenuItem.PerformClick()
+                   Pick(main, "Burg")
+                   Pick(main, "Turm")
+                   Assert.Equal("Schöne Aussicht", main.txtcom.Text)
+                   UI.Answer(UI.Type("", given))
+                   main.BemerkungVergebenToolStripMenuItem.PerformClick()
+                   Pick(main, "Burg")
+                   Pick(main, "Turm")
+                   Assert.Equal("Schöne Aussicht", main.txtcom.Text)
+               End Sub)
+        Assert.Equal({"", "Schöne Aussicht"}, given)
+    End Sub
+
+    <Fact>
+    Sub ChangeGroupRenamesThePictureIntoTheChosenGroup()
+        Dim data = Urlaub()
+        UI.Run(Sub()
+                   Dim main = Open(data)
+                   Pick(main, "Haus")
+                   UI.Answer(Sub(dialog)
+                                 Dim chooser = CType(dialog, frmsetgruppe)
+                                 Assert.Equal({"Allgemein", "Privat"}, chooser.cmbgruppe.Items.Cast(Of String))
+                                 chooser.cmbgruppe.Text = "Privat"
+                                 chooser.Button1.PerformClick()
+                             End Sub)
+                   main.GruToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Burg", "Haus", "Turm"}, main.TreeView1.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(t) t))
+               End Sub)
+        Assert.Contains("Privat+Haus#48!1_11!5.jpg", Names(data))
+        Assert.DoesNotContain("Allgemein+Haus#48!1_11!5.jpg", Names(data))
+    End Sub
 End Class

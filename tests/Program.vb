@@ -19,6 +19,14 @@ Module Program
         End Using
     End Sub
 
+    ''' <summary>A JPEG whose little-endian EXIF holds this GPS position, written by exiftool.</summary>
+    Sub GpsJpeg(file As String, lat As Double, lng As Double)
+        Jpeg(file)
+        Dim args = String.Format(Globalization.CultureInfo.InvariantCulture, "-q -overwrite_original -ExifByteOrder=II -GPSLatitude={0} -GPSLatitudeRef={1} -GPSLongitude={2} -GPSLongitudeRef={3} ""{4}""",
+                                 Math.Abs(lat), If(lat < 0, "S", "N"), Math.Abs(lng), If(lng < 0, "W", "E"), file)
+        Process.Start(New ProcessStartInfo("exiftool", args) With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
     ''' <summary>
     ''' A data folder holding the empty folder Alt and the folder Urlaub: two pictures each in
     ''' the groups Privat and Allgemein, and Privat's track Privat.gpx, whose waypoint names Turm.

@@ -35,4 +35,27 @@ Public Class TrackTests
         Assert.True(File.Exists(tagged))
         Assert.Contains("<name>BILD:Tour+IMG1#49!55_7!3.jpg </name>", File.ReadAllText(Path.Combine(data, "Urlaub", "Tour.gpx")))
     End Sub
+
+    <Fact>
+    Sub SavedTrackKeepsPointsAndWaypoints()
+        Dim data = NewData(), gpx = Path.Combine(data, "in.gpx"), saved = Path.Combine(data, "out.gpx")
+        File.WriteAllLines(gpx, {"<gpx><trk><trkseg>",
+            "<trkpt lat='49.5' lon='7.25'><ele>200</ele>", "<time>2026-06-01T10:00:00Z</time></trkpt>",
+            "<trkpt lat='49.6' lon='7.3'><ele>210</ele>", "<time>2026-06-01T10:00:10Z</time></trkpt>",
+            "</trkseg></trk>",
+            "<wpt lat='49.7' lon='7.4'><ele>5</ele>", "<time>2026-06-01T10:00:30Z</time>", "<name>Bild:Turm.jpg</name></wpt>",
+            "</gpx>"})
+        UI.Run(Sub()
+                   Dim track = Phototagger.My.MyProject.Forms.frmADDTrack
+                   track.ReadGPX(gpx)
+                   Assert.Equal("Bild:Turm.jpg", track.DG.Item(9, 2).Value)
+                   Assert.Equal("Bild:Turm.jpg", track.DG.Item(12, 3).Value)
+                   track.SaveMarkedTrack(saved)
+                   track.ReadGPX(saved)
+                   Assert.Equal({"49.5", "49.6", "49.7", "49.7", "49.7"}, track.DG.Rows.Cast(Of DataGridViewRow).Take(5).Select(Function(r) r.Cells(1).Value))
+                   Assert.Equal("Bild:Turm.jpg ", track.DG.Item(9, 2).Value)
+                   Assert.Equal("BILD:Bild:Turm.jpg ", track.DG.Item(9, 4).Value)
+               End Sub)
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(File.ReadAllText(saved), "<trkpt ").Count)
+    End Sub
 End Class

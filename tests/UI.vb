@@ -71,6 +71,11 @@ Module UI
                End Sub
     End Function
 
+    ''' <summary>Raises a control's event as Windows Forms does, through its protected On... method.</summary>
+    Sub Raise(control As Control, method As String, e As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
     Private Sub Tick(sender As Object, e As EventArgs)
         Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
         If dialog Is Nothing Then Return
