@@ -265,10 +265,11 @@ Namespace GMap.NET.WindowsForms.Markers
             Me.Type = type
         End Sub
 
-        ' A dot in the type's colour, centred on the point.
+        ' A dot in the type's colour with a white ring, centred on the point.
         Public Overrides Sub OnRender(g As Graphics, p As Point)
             Dim r = If(Type = GMarkerGoogleType.blue, 6, 9)
             g.FillEllipse(If(Type = GMarkerGoogleType.blue, Brushes.Blue, Brushes.Red), p.X - r, p.Y - r, 2 * r, 2 * r)
+            g.DrawEllipse(Pens.White, p.X - r, p.Y - r, 2 * r, 2 * r)
         End Sub
     End Class
 End Namespace
