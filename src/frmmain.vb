@@ -76,7 +76,7 @@ Public Class frmmain
         Dim Route As GMapRoute
         Dim Position As New PointLatLng()
         Dim Punkte As New List(Of PointLatLng)()
-        Dim xml As System.Xml.XmlReader = New System.Xml.XmlTextReader(Filename)
+        Using xml As System.Xml.XmlReader = New System.Xml.XmlTextReader(Filename)
         ' Only one track is shown at a time, so the overlay is cleared first.
         TOP_backs.Routes.Clear()
         TOP_backs.Markers.Clear()
@@ -97,6 +97,7 @@ Public Class frmmain
 
             .Close()
         End With
+        End Using
         Route = New GMapRoute(Punkte, "back")
         Route.Stroke.Color = Color.Red
         TOP_backs.Routes.Add(Route)
@@ -284,14 +285,14 @@ Public Class frmmain
         Dim Z As String
         Try
             ' Dir returns "" when the file is missing. In that case the two default groups are
-            ' written.
+            ' written, then read back like an existing file.
             If Dir(Application.StartupPath & "\Gruppen.txt") = "" Then
 
                 FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Output)
                 Print(1, "Allgemein" & vbNewLine)
                 Print(1, "Privat" & vbNewLine)
                 FileClose(1)
-            Else
+            End If
                 FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)
                 Do While Not EOF(1)
                     Z = LineInput(1)
@@ -300,7 +301,6 @@ Public Class frmmain
                 Loop
                 FileClose(1)
                 cmbgruppe.Text = "Allgemein"
-            End If
         Catch ex As Exception
 
         End Try
@@ -477,7 +477,7 @@ Public Class frmmain
             ' line is shown.
             If Dir(ss.Datenpfad & "\" & TSCordner.Text & "\" & tDat & ".txt") <> "" Then
                 FileOpen(1, ss.Datenpfad & "\" & TSCordner.Text & "\" & tDat & ".txt", OpenMode.Input)
-                Badd = LineInput(1)
+                If Not EOF(1) Then Badd = LineInput(1)
                 FileClose(1)
                 txtcom.Text = Badd
             Else
@@ -703,13 +703,14 @@ Public Class frmmain
         B = Teil2(Buffer, "#")
         B2 = Teil2(Teil1(Buffer, "#"), "+") 'Beschreibung
         B2 = InputBox("Neuen Namen vergeben", "Umbenennen", B2)
-        If B2 = "" Then Exit Sub
+        If B2 = "" Or B2 = Teil2(Teil1(Buffer, "#"), "+") Then Exit Sub
         ' Only the description changes, and the group and coordinates are kept. For the new name
         ' "Burg", "Privat+Turm#49!5_7!25.jpg" becomes "Privat+Burg#49!5_7!25.jpg". The copy
         ' followed by Kill performs the rename.
         B2 = A & "+" & B2 & "#" & B
         FileCopy(Lokale_ADR & Buffer, Lokale_ADR & B2)
         Kill(Lokale_ADR & Buffer)
+        If Dir(Lokale_ADR & Teil1(Buffer, ".") & ".txt") <> "" Then Rename(Lokale_ADR & Teil1(Buffer, ".") & ".txt", Lokale_ADR & Teil1(B2, ".") & ".txt")
 
         'Umbenennen in der GPX Datei 
 
@@ -750,7 +751,7 @@ Public Class frmmain
         X = Teil1(Buffer, ".")
         If Dir(ss.Datenpfad & "\" & TSCordner.Text & "\" & X & ".txt") <> "" Then
             FileOpen(1, ss.Datenpfad & "\" & TSCordner.Text & "\" & X & ".txt", OpenMode.Input)
-            A = LineInput(1)
+            If Not EOF(1) Then A = LineInput(1)
             A2 = A
             FileClose(1)
         End If
@@ -874,13 +875,16 @@ Public Class frmmain
         Lokale_ADR = ss.Datenpfad & "\" & TSCordner.Text & "\"
         A = Teil1(Buffer, "+") 'Gruppe
         B = Teil2(Buffer, "+")
+        NeueGruppe = ""
         frmsetgruppe.ShowDialog()
         ' NeueGruppe is set by frmsetgruppe. If it is left empty, the picture keeps its group, and
         ' B carries the description and coordinates unchanged.
         If NeueGruppe = "" Then NeueGruppe = A
         B2 = NeueGruppe & "+" & B
+        If B2 = Buffer Then Exit Sub
         FileCopy(Lokale_ADR & Buffer, Lokale_ADR & B2)
         Kill(Lokale_ADR & Buffer)
+        If Dir(Lokale_ADR & Teil1(Buffer, ".") & ".txt") <> "" Then Rename(Lokale_ADR & Teil1(Buffer, ".") & ".txt", Lokale_ADR & Teil1(B2, ".") & ".txt")
 
         LoadData(TSCordner.Text)
         Try
