@@ -130,6 +130,7 @@ Public Class frmADDTrack
         Exit Sub
 errHandel:
         FileClose()
+        If Gpx IsNot Nothing Then Gpx.Close()
 
 
         MsgBox("Error during import GPX!" & vbNewLine & Err.Description & vbNewLine & "Source: " & Err.Source)
@@ -140,6 +141,7 @@ errHandel:
         dgbilder.Rows.Clear()
         frmmain.FD.ShowDialog()
         txtbilder.Text = frmmain.FD.SelectedPath
+        If txtbilder.Text = "" Then Exit Sub
         Dim Files = System.IO.Directory.GetFiles(txtbilder.Text) ' Save fullpath of file to items  
         Dim items As String
         For Each items In Files
@@ -181,8 +183,8 @@ errHandel:
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         For i As Integer = 0 To DG.Rows.Count - 1
-            ' Empty time cells are left alone, as in the grid's blank last row.
-            If DG.Item(0, i).Value <> "" Then
+            ' Empty or blank time cells are left alone, as in the grid's blank last row.
+            If Trim(DG.Item(0, i).Value) <> "" Then
                 Dim tdatum As Date = Date.Parse(DG.Item(0, i).Value)
                 ' The shift is added on every click, so two clicks of +2 move the times by 4
                 ' hours. The control allows -6 to 6. For example, 10:15:30 with +2 becomes
@@ -335,11 +337,11 @@ nxt:
 
         Print(1, tmp)
         For d = 0 To DG.Rows.Count - 2
-            If (Len(CStr(DG.Item(9, d).Value)) > 1) Then
+            If (Len(CStr(DG.Item(9, d).Value)) > 0 And TypeOf DG.Item(9, d).Value Is String) Then
 
                 Print(1, "  <wpt lat='" & Replace(DG.Item(1, d).Value, ",", ".") & "' lon='" & Replace(DG.Item(2, d).Value, ",", ".") & "'>" & vbNewLine)
                 Print(1, "<ele>" & DG.Item(3, d).Value & " </ele>" & vbNewLine)
-                Print(1, "<name>" & DG.Item(9, d).Value & " </name>")
+                Print(1, "<name>" & System.Security.SecurityElement.Escape(DG.Item(9, d).Value) & " </name>")
                 Print(1, "<sym>Waypoint</sym>" & vbNewLine)
                 Print(1, "</wpt>")
                 Print(1, vbNewLine)
@@ -349,7 +351,7 @@ nxt:
 
                 Print(1, "  <wpt lat='" & Replace(DG.Item(1, d).Value, ",", ".") & "' lon='" & Replace(DG.Item(2, d).Value, ",", ".") & "'>" & vbNewLine)
                 Print(1, "<ele>" & DG.Item(3, d).Value & " </ele>" & vbNewLine)
-                Print(1, "<name>BILD:" & DG.Item(12, d).Value & " </name>")
+                Print(1, "<name>BILD:" & System.Security.SecurityElement.Escape(DG.Item(12, d).Value) & " </name>")
                 Print(1, "<sym>BILD</sym>" & vbNewLine)
                 Print(1, "</wpt>")
                 Print(1, vbNewLine)

@@ -16,6 +16,8 @@ Public Class TrackTests
                    track.Button1.PerformClick()
                    Assert.Equal("2026-06-01 10:00:10", track.DG.Item(0, 1).Value)
 
+                   UI.Answer(UI.Click("Cancel"))
+                   track.Button2.PerformClick()
                    main.FD.SelectedPath = photos
                    UI.Answer(UI.Click("OK"))
                    track.Button2.PerformClick()
@@ -43,18 +45,23 @@ Public Class TrackTests
             "<trkpt lat='49.5' lon='7.25'><ele>200</ele>", "<time>2026-06-01T10:00:00Z</time></trkpt>",
             "<trkpt lat='49.6' lon='7.3'><ele>210</ele>", "<time>2026-06-01T10:00:10Z</time></trkpt>",
             "</trkseg></trk>",
-            "<wpt lat='49.7' lon='7.4'><ele>5</ele>", "<time>2026-06-01T10:00:30Z</time>", "<name>Bild:Turm.jpg</name></wpt>",
+            "<wpt lat='49.7' lon='7.4'><ele>5</ele>", "<time>2026-06-01T10:00:30Z</time>", "<name>Bild:Turm &amp; Tor.jpg</name></wpt>",
             "</gpx>"})
         UI.Run(Sub()
                    Dim track = Phototagger.My.MyProject.Forms.frmADDTrack
+                   track.Show()
                    track.ReadGPX(gpx)
-                   Assert.Equal("Bild:Turm.jpg", track.DG.Item(9, 2).Value)
-                   Assert.Equal("Bild:Turm.jpg", track.DG.Item(12, 3).Value)
+                   Assert.Equal("Bild:Turm & Tor.jpg", track.DG.Item(9, 2).Value)
+                   Assert.Equal("Bild:Turm & Tor.jpg", track.DG.Item(12, 3).Value)
                    track.SaveMarkedTrack(saved)
                    track.ReadGPX(saved)
                    Assert.Equal({"49.5", "49.6", "49.7", "49.7", "49.7"}, track.DG.Rows.Cast(Of DataGridViewRow).Take(5).Select(Function(r) r.Cells(1).Value))
-                   Assert.Equal("Bild:Turm.jpg ", track.DG.Item(9, 2).Value)
-                   Assert.Equal("BILD:Bild:Turm.jpg ", track.DG.Item(9, 4).Value)
+                   Assert.Equal("Bild:Turm & Tor.jpg ", track.DG.Item(9, 2).Value)
+                   Assert.Equal("BILD:Bild:Turm & Tor.jpg ", track.DG.Item(9, 4).Value)
+                   track.UD.Value = 1
+                   UI.Answer(UI.Click("OK"))
+                   track.Button3.PerformClick()
+                   Assert.Equal("2026-06-01 11:00:10", track.DG.Item(0, 1).Value)
                End Sub)
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(File.ReadAllText(saved), "<trkpt ").Count)
     End Sub
