@@ -151,11 +151,11 @@ Ende:
 
             If Mid(koor, 1, 1) = "-" Then NS = "S" Else NS = "N"
             Dim grad As String
-            grad = Replace(Teil1(koor, "."), "-", "")
+            grad = Replace(Teil1(koor & ".", "."), "-", "")
             Dim min As Double
             ' The digits after the dot are rebuilt as "0." plus the digits, so the sign and the
             ' whole degrees do not enter the minutes.
-            min = Val("0." & Teil2(koor, "."))
+            min = Val("0." & Teil2(koor & ".", "."))
             min = Format(min * 60, "0.000")
             Return NS & "°" & grad & " " & Str(min)
 
@@ -171,9 +171,9 @@ Ende:
         Dim NS As String
         If Mid(koor, 1, 1) = "-" Then NS = "W" Else NS = "E"
         Dim grad As String
-        grad = Replace(Teil1(koor, "."), "-", "")
+        grad = Replace(Teil1(koor & ".", "."), "-", "")
         Dim min As Double
-        min = Val("0." & Teil2(koor, "."))
+        min = Val("0." & Teil2(koor & ".", "."))
         min = Format(min * 60, "0.000")
         Return NS & "°" & grad & " " & Str(min)
 

@@ -54,7 +54,7 @@ Public Class frmsettings
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        frmmain.FD.ShowDialog()
+        If frmmain.FD.ShowDialog() <> DialogResult.OK Then Exit Sub
         txtdatenpfad.Text = frmmain.FD.SelectedPath
 
     End Sub
