@@ -264,6 +264,7 @@ Partial Class frmADDTrack
         Me.pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.pb.TabIndex = 9
         Me.pb.TabStop = False
+        Me.pb.WaitOnLoad = True
         '
         'Button4
         '

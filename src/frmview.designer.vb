@@ -38,6 +38,7 @@ Partial Class frmview
         Me.PB1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.PB1.TabIndex = 0
         Me.PB1.TabStop = False
+        Me.PB1.WaitOnLoad = True
         '
         'GMap1
         '
