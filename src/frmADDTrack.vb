@@ -369,7 +369,7 @@ errhandel:
     End Sub
 
   
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtziel.TextChanged
+    Private Sub txtziel_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtziel.TextChanged
 
     End Sub
 

@@ -110,7 +110,7 @@ Public Class frmmain
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmmain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' ReadCFG has to run before Initial_Map, which takes the proxy and home position from ss.
         ' ReadOrdner fires LoadData through TSCordner_TextChanged, so it comes after the map and
@@ -134,13 +134,13 @@ Public Class frmmain
                 Debug.Print(IO.Directory.GetParent(Folders).ToString)
                 Ordnername = Replace(Replace(Folders, IO.Directory.GetParent(Folders).ToString(), ""), DirectorySeparatorChar, "")
                 ' A folder named "88" is left out of this menu, though ReadOrdner still lists it.
-                If Not (Ordnername = "88") Then ToolStripMenuItem2.DropDownItems.Add(Ordnername, Nothing, AddressOf ext2)
+                If Not (Ordnername = "88") Then ToolStripMenuItem2.DropDownItems.Add(Ordnername, Nothing, AddressOf OrdnerAuswählen_Click)
             Next
         Catch ex As Exception
 
         End Try
     End Sub
-    Private Sub ext2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OrdnerAuswählen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Setting Text reloads the tree through TSCordner_TextChanged.
         TSCordner.Text = sender.ToString()
         txtmain.Text = "Bild nach <" & TSCordner.Text & "> hinzufügen"
