@@ -251,7 +251,7 @@ Ende:
                           As Double
 
 
-        Const Pi As Double = 3.1415926535897931
+        Const Pi As Double = Math.PI
 
         Dim LatA As Double
         Dim LonA As Double
@@ -306,7 +306,7 @@ Ende:
                            ByVal Nstop As Double, ByVal Wstop As Double) _
                            As Double
 
-        Const Pi As Double = 3.1415926535897931
+        Const Pi As Double = Math.PI
 
         Dim LatA As Double
         Dim LonA As Double
