@@ -259,7 +259,6 @@ Ende:
         Dim LonB As Double
         Dim ergebnis As Double
         Dim sonderergebnis As Double
-        Dim n_zahl As Double
 
         LatA = Nstart * Pi / 180
         LonA = Wstart * Pi / 180
@@ -314,7 +313,6 @@ Ende:
         Dim LonB As Double
         Dim ergebnis As Double
         Dim sonderergebnis As Double
-        Dim n_zahl As Double
 
         LatA = Nstart * Pi / 180
         LonA = Wstart * Pi / 180

@@ -75,9 +75,8 @@ Public Class frmADDTrack
 
                     If .Name = "time" Then
                         Ztime = .ReadElementContentAsString
-                        Dim date_time As String = Ztime
-                        Tdatum = Teil1(date_time, "T")
-                        Ttime = Teil2(date_time, "T")
+                        Tdatum = Teil1(Ztime, "T")
+                        Ttime = Teil2(Ztime, "T")
                         ' This drops the last character, so "10:15:30Z" becomes "10:15:30".
                         Ttime = Mid(Ttime, 1, Len(Ttime) - 1)
 
@@ -126,7 +125,6 @@ Public Class frmADDTrack
         Gpx.Close()
         Gpx = Nothing
 
-        Dim fl As String = System.IO.Path.GetFileName(Fname)
         Exit Sub
 errHandel:
         FileClose()
@@ -155,7 +153,7 @@ errHandel:
         Try
             ReadDAte = ""
 
-            Dim ts As String = 0
+            Dim ts As String
             Dim ts1 As String
             Dim ts2 As String
 
@@ -211,7 +209,6 @@ errHandel:
         Dim anzahl As Integer
 
         Try
-            Dim fnname As String = System.IO.Path.GetFileName(txttrack.Text)
             Dim Nname As String = System.IO.Path.GetFileName(txtziel.Text)
 
             pbBilder.Maximum = dgbilder.Rows.Count

@@ -158,7 +158,6 @@ Public Class frmmain
         Dim Ordner As String
         Ordner = "D:\test"
 
-        Dim AktualDatei As String
         Dim StartBild As String
         Try
             ' Buffer holds the stored file name of the picture last selected in
@@ -864,7 +863,6 @@ Public Class frmmain
     End Sub
 
     Private Sub GruToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GruToolStripMenuItem.Click
-        Dim H As String
 
         Dim Lokale_ADR As String
         Dim A As String
@@ -995,7 +993,6 @@ Public Class frmmain
         Dim Ordner As String
         Ordner = "D:\test"
 
-        Dim AktualDatei As String
         Dim StartBild As String
         Try
             StartBild = Buffer
