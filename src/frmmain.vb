@@ -413,7 +413,7 @@ Public Class frmmain
 
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        Dim npc As GMapMarker
+        Dim Bildmarker As GMapMarker
         Dim Badd As String
         Dim Werte As PointLatLng
         Dim tDat As String
@@ -446,14 +446,14 @@ Public Class frmmain
                 GMap1.Zoom = Val(ss.zoom)
                 GMap1.Refresh()
                 ' The same marker goes on the main map's overlay and on frmview's overlay.
-                npc = New GMarkerGoogle(Werte, GMarkerGoogleType.blue)
+                Bildmarker = New GMarkerGoogle(Werte, GMarkerGoogleType.blue)
                 TOP_POI.Markers.Clear()
-                TOP_POI.Markers.Add(npc)
+                TOP_POI.Markers.Add(Bildmarker)
                 frmview.GMap1.Position = Werte
                 frmview.GMap1.Zoom = TB.Value
                 frmview.GMap1.Refresh()
                 TOP_View.Markers.Clear()
-                TOP_View.Markers.Add(npc)
+                TOP_View.Markers.Add(Bildmarker)
 
             Else
                 'Hier sollte der Track angezeigt werden
@@ -850,11 +850,11 @@ Public Class frmmain
     Private Sub GMap1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GMap1.MouseClick
         If LCase(ToDo) = "set" Then
             Dim pos As PointLatLng
-            Dim de As GMarkerGoogle
+            Dim Klickmarker As GMarkerGoogle
             pos = GMap1.FromLocalToLatLng(e.X, e.Y)
             TOP_Click.Markers.Clear()
-            de = New GMarkerGoogle(pos, GMarkerGoogleType.red_big_stop)
-            TOP_Click.Markers.Add(de)
+            Klickmarker = New GMarkerGoogle(pos, GMarkerGoogleType.red_big_stop)
+            TOP_Click.Markers.Add(Klickmarker)
             ' pos.Lat.ToString follows the current culture and can give a comma. The text boxes
             ' keep "." so Button2_Click can swap it for "!".
             txtlat.Text = Replace(pos.Lat.ToString, ",", ".")
